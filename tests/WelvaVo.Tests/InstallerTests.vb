@@ -73,15 +73,16 @@ Public Class InstallerTests
             For Each name As String In Files
                 File.WriteAllBytes(Path.Combine(published, name), Served(name, round))
             Next
-            Dim completed As Boolean
+            Dim completed As Boolean, installed As Boolean
             RunProgram(Function(form)
                            Dim installa As Button = CType(form.Controls("btnInstalla"), Button)
                            If installa.Visible Then installa.PerformClick()
                            completed = form.Controls("lbl6").Visible
-                           Return form.Controls("btnEsci").Visible AndAlso Files.All(Function(name) Holds(Path.Combine(target, name), Served(name, round)))
+                           installed = form.Controls("btnEsci").Visible AndAlso Files.All(Function(name) Holds(Path.Combine(target, name), Served(name, round)))
+                           Return installed
                        End Function)
             Assert.True(completed)
-            Assert.All(Files, Sub(name) Assert.Equal(Served(name, round), File.ReadAllBytes(Path.Combine(target, name))))
+            Assert.True(installed, "the 13 files do not hold the served bytes")
         Next
         Assert.All({"IVAN", "CUD", "UNSC"}, Sub(folder) Assert.True(Directory.Exists(Path.Combine(target, folder))))
     End Sub
