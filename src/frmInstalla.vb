@@ -225,51 +225,69 @@ Public Class frmInstalla
         btnEsci.Visible = True
     End Sub
 
+    Private Sub Scaricato(ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        If e.Error IsNot Nothing Then lbl6.Text = "Installazione non riuscita: " & e.Error.Message
+        conteggio = conteggio + 1
+        If conteggio = 13 Then Fine()
+    End Sub
+
     Private Sub btnEsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsci.Click
         MyBase.Dispose()
     End Sub
 
     Private Sub downExcel_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downExcel.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downWord_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downWord.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downR_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downR.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downSharp_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downSharp.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downFBA_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downFBA.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downFCM_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downFCM.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downLibIva23_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downLibIva23.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downLibUNSC_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downLibUNSC.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downDich_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downDich.DownloadFileCompleted
-        Fine()
+        Scaricato(e)
     End Sub
 
     Private Sub downIvab_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downIvab.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downIvan_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downIvan.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downImu_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downImu.DownloadFileCompleted
     End Sub
 
     Private Sub downCUD_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downCUD.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
     Private Sub downUNSC_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downUNSC.DownloadFileCompleted
+        Scaricato(e)
     End Sub
 
 

@@ -69,20 +69,27 @@ Public Class InstallerTests
         Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", port)
         Environment.CurrentDirectory = work
         Dim target As String = Path.Combine(work, "C:", "SSTUDIO", "DICHIARA24")
-        For Each round As Integer In {1, 2} ' the second install finds the first one's files there
+        ' the second install finds the first one's files there; in the third UNSC24.exe is no longer published
+        For Each round As Integer In {1, 2, 3}
             For Each name As String In Files
                 File.WriteAllBytes(Path.Combine(published, name), Served(name, round))
             Next
-            Dim completed As Boolean, installed As Boolean
+            If round = 3 Then File.Delete(Path.Combine(published, "UNSC24.exe"))
+            Dim shown As String = "", installed As Boolean
             RunProgram(Function(form)
                            Dim installa As Button = CType(form.Controls("btnInstalla"), Button)
                            If installa.Visible Then installa.PerformClick()
-                           completed = form.Controls("lbl6").Visible
-                           installed = form.Controls("btnEsci").Visible AndAlso Files.All(Function(name) Holds(Path.Combine(target, name), Served(name, round)))
-                           Return installed
+                           If Not form.Controls("btnEsci").Visible Then Return False
+                           shown = If(form.Controls("lbl6").Visible, form.Controls("lbl6").Text, "")
+                           installed = Files.All(Function(name) Holds(Path.Combine(target, name), Served(name, round)))
+                           Return True
                        End Function)
-            Assert.True(completed)
-            Assert.True(installed, "the 13 files do not hold the served bytes")
+            If round = 3 Then
+                Assert.StartsWith("Installazione non riuscita: ", shown)
+            Else
+                Assert.StartsWith("Installazione completata", shown)
+                Assert.True(installed, "the exit shows before the 13 files hold the served bytes")
+            End If
         Next
         Assert.All({"IVAN", "CUD", "UNSC"}, Sub(folder) Assert.True(Directory.Exists(Path.Combine(target, folder))))
     End Sub
