@@ -5,7 +5,7 @@ Public Class frmInstalla
     Dim WithEvents downR As New System.Net.WebClient
     Dim WithEvents downFBA As New System.Net.WebClient
     Dim WithEvents downFCM As New System.Net.WebClient
-    Dim WithEvents downLibIva23 As New System.Net.WebClient
+    Dim WithEvents downLibDich As New System.Net.WebClient
     Dim WithEvents downLibUNSC As New System.Net.WebClient
     Dim WithEvents downDich As New System.Net.WebClient
     Dim WithEvents downF24 As New System.Net.WebClient
@@ -126,7 +126,7 @@ Public Class frmInstalla
             Catch
             End Try
         End If
-        downLibIva23.DownloadFileAsync(New Uri(s1), s2)
+        downLibDich.DownloadFileAsync(New Uri(s1), s2)
 
         'UNSC24
         s1 = "http://www.download.example/SSTUDIO/SS00/DICHIARA24/PrirobexUNSC24.dll"
@@ -259,7 +259,7 @@ Public Class frmInstalla
         Scaricato(e)
     End Sub
 
-    Private Sub downLibIva23_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downLibIva23.DownloadFileCompleted
+    Private Sub downLibDich_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downLibDich.DownloadFileCompleted
         Scaricato(e)
     End Sub
 
@@ -341,7 +341,7 @@ Public Class frmInstalla
         lblContabilita.Refresh()
     End Sub
 
-    Private Sub downLibIva23_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles downLibIva23.DownloadProgressChanged
+    Private Sub downLibDich_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles downLibDich.DownloadProgressChanged
         Me.Cursor = Cursors.WaitCursor
         pBarContabile.Visible = True
         pBarContabile.Show()
